@@ -1,0 +1,114 @@
+Imports System.Security.Cryptography
+
+Public Class approval
+    Inherits System.Web.UI.Page
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If Request.QueryString("approved") = "yes" Then
+
+            PanleInsertConfirmation.Visible = True
+            linkbtoonEdit.Visible = False
+            LinkButtonShowFormHideConfirm.Visible = False
+
+        Else
+            LinkButtonShowFormHideConfirm.Visible = True
+        End If
+
+        If Session("lat") = "" Then
+            Response.Redirect("form.aspx")
+        End If
+
+        LabelLat.Text = Session("lat")
+        LabelLong.Text = Session("long")
+        LabelType.Text = Session("typ")
+        LabelPhone.Text = Session("phn")
+        LabelCity.Text = Session("cty")
+
+        If Session("cty") = 1 Then
+            LabelCity.Text = "Sulaymanyah"
+
+        ElseIf Session("cty") = 2 Then
+            LabelCity.Text = "Erbil"
+        ElseIf Session("cty") = 3 Then
+            LabelCity.Text = "kirkuk"
+        ElseIf Session("cty") = 3 Then
+            LabelCity.Text = "Duhok"
+
+        ElseIf Session("cty") = 4 Then
+            LabelCity.Text = "Halabja"
+        ElseIf Session("cty") = 5 Then
+            LabelCity.Text = "Kirkuk"
+
+        End If
+
+        LabelName.Text = Session("nme")
+        LabelDescription.Text = Session("desc")
+
+    End Sub
+
+    Protected Sub buttonConfirm_Click(sender As Object, e As EventArgs) Handles buttonConfirm.Click
+
+        panelWrongPassword.Visible = False
+        If textBox_confirmation.Text = Session("verfCode") Then
+            Try
+
+
+                sdsPlaces.Insert()
+                Response.Redirect("congrats.aspx")
+
+
+            Catch ex As Exception
+
+            End Try
+
+        Else
+
+            panelWrongPassword.Visible = True
+
+        End If
+    End Sub
+
+    Protected Sub linkbtoonEdit_Click(sender As Object, e As EventArgs) Handles linkbtoonEdit.Click
+        Response.Redirect("form.aspx?edit=yes")
+    End Sub
+
+    Private Shared Function SecureNext(ByVal maxValue As Integer) As Integer
+        Dim buffer(3) As Byte
+        Using rng As RandomNumberGenerator = RandomNumberGenerator.Create()
+            rng.GetBytes(buffer)
+        End Using
+        Return CInt(BitConverter.ToUInt32(buffer, 0) Mod CUInt(maxValue))
+    End Function
+
+    Protected Sub LinkButtonShowFormHideConfirm_Click(sender As Object, e As EventArgs) Handles LinkButtonShowFormHideConfirm.Click
+
+        Dim values As String = "1234567890"
+
+        Dim passwordString As String = values
+        passwordString += Convert.ToString(values)
+
+        Dim len = Int32.Parse(6)
+
+        Dim otp As String = String.Empty
+        For i As Integer = 0 To len - 1
+
+
+            Dim str As String = String.Empty
+
+            Dim n As Integer = SecureNext(passwordString.Length)
+            str = passwordString.ToCharArray()(n).ToString()
+
+            Do While otp.IndexOf(str) <> -1
+                n = SecureNext(passwordString.Length)
+                str = passwordString.ToCharArray()(n).ToString()
+            Loop
+            otp += str
+
+        Next
+        Session("verfCode") = otp
+
+        Response.Redirect("approval.aspx?approved=yes")
+
+
+    End Sub
+End Class
