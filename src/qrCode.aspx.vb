@@ -13,7 +13,7 @@ Public Class qrCode
 
         Dim qrCodeGenerator = New QRCodeGenerator()
         ' Level Q lets a reader recover roughly a quarter of damaged codewords.
-        Dim qrCodeResult = qrCodeGenerator.CreateQrCode(qrCodeData, QRCodeGenerator.ECCLevel.Q)
+        Dim qrCodeResult = New QRCoder.QRCode(qrCodeGenerator.CreateQrCode(qrCodeData, QRCodeGenerator.ECCLevel.Q))
         Dim img As System.Web.UI.WebControls.Image = New System.Web.UI.WebControls.Image()
         img.Height = 150
         img.Width = 150

@@ -78,7 +78,7 @@ Public Class search
 
                     Dim qr As QRCodeGenerator = New QRCodeGenerator()
                     ' Level Q can recover about a quarter of the code if it is damaged.
-                    Dim dt As QRCodeGenerator.QRCode = qr.CreateQrCode(coordinate, QRCodeGenerator.ECCLevel.Q)
+                    Dim dt As QRCoder.QRCode = New QRCoder.QRCode(qr.CreateQrCode(coordinate, QRCodeGenerator.ECCLevel.Q))
                     Dim imgBarCode As System.Web.UI.WebControls.Image = New System.Web.UI.WebControls.Image()
                     imgBarCode.Height = 200
                     imgBarCode.Width = 200
