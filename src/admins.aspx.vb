@@ -69,6 +69,7 @@ Public Class admins
     End Sub
 
     Protected Sub LinkButton2_Click(sender As Object, e As EventArgs)
+        sqldsSetDeleted.UpdateParameters("sysUser_id").DefaultValue = CType(sender, LinkButton).CommandArgument
         sqldsSetDeleted.Update()
         GridView1.DataBind()
     End Sub

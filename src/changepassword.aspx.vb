@@ -13,14 +13,14 @@ Public Class changepassword
                   LblOldPass.Text = Decrypt(drv("user_pass"))
                 Next
         Else
-            Response.Redirect("users.aspx")
+            Response.Redirect("costumers.aspx")
         End If
     End Sub
 
     Private Function Decrypt(ByVal cipherText As String) As String
 
-        Dim passPhrase As String = "YOUR_PASSPHRASE_HERE"
-        Dim saltValue As Byte() = System.Text.Encoding.ASCII.GetBytes("YOUR_SALT_HERE")
+        Dim passPhrase As String = "ENCRYPTION_KEY_PLACEHOLDER"
+        Dim saltValue As Byte() = New Byte() {&H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0}
 
         cipherText = cipherText.Replace(" ", "+")
         Dim cipherBytes = Convert.FromBase64String(cipherText)
@@ -43,8 +43,8 @@ Public Class changepassword
 
     Private Function Encrypt(ByVal clearText As String) As String
 
-        Dim passPhrase As String = "YOUR_PASSPHRASE_HERE"
-        Dim saltValue As Byte() = System.Text.Encoding.ASCII.GetBytes("YOUR_SALT_HERE")
+        Dim passPhrase As String = "ENCRYPTION_KEY_PLACEHOLDER"
+        Dim saltValue As Byte() = New Byte() {&H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0}
 
         Dim bytes = System.Text.Encoding.Unicode.GetBytes(clearText)
 

@@ -36,7 +36,7 @@ Public Class costumers
         Dim EncryptionKey As String = "ENCRYPTION_KEY_PLACEHOLDER"
         Dim clearBytes As Byte() = Encoding.Unicode.GetBytes(clearText)
         Using encryptor As Aes = Aes.Create()
-            Dim pdb As New Rfc2898DeriveBytes(EncryptionKey, Encoding.ASCII.GetBytes("SALT_PLACEHOLDER"))
+            Dim pdb As New Rfc2898DeriveBytes(EncryptionKey, New Byte() {&H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0})
             encryptor.Key = pdb.GetBytes(32)
             encryptor.IV = pdb.GetBytes(16)
             Using ms As New MemoryStream()
