@@ -1,0 +1,17 @@
+<%@ Page Title="Places" MasterPageFile="~/site.2.Master" %>
+
+<asp:Content ContentPlaceHolderID="ContentPlaceHolder1" runat="server">
+    <h2>Places</h2>
+    <asp:GridView ID="gvPlaces" runat="server" DataSourceID="sdsPlaces" AutoGenerateColumns="false">
+        <Columns>
+            <asp:BoundField DataField="p_id" HeaderText="Id" />
+            <asp:BoundField DataField="p_name" HeaderText="Name" />
+            <asp:BoundField DataField="p_phoneNumber" HeaderText="Phone" />
+            <asp:BoundField DataField="c_name" HeaderText="City" />
+            <asp:BoundField DataField="approved" HeaderText="Approved" />
+            <asp:HyperLinkField DataNavigateUrlFields="p_id" DataNavigateUrlFormatString="display.aspx?id={0}" Text="Show" />
+        </Columns>
+    </asp:GridView>
+    <asp:SqlDataSource ID="sdsPlaces" runat="server" ConnectionString="<%$ ConnectionStrings:allevel %>" ProviderName="<%$ ConnectionStrings:allevel.ProviderName %>"
+        SelectCommand="SELECT p.p_id, p.p_name, p.p_phoneNumber, c.c_name, p.approved FROM places p JOIN cities c ON c.c_id = p.p_city" />
+</asp:Content>
