@@ -1,6 +1,7 @@
 #!/usr/bin/env bash
 # Builds the site, makes its database when it is missing, and serves it on
-# http://127.0.0.1:8080 (fastcgi-mono-server4 behind nginx) until stopped.
+# http://127.0.0.1:8080 (fastcgi-mono-server4 behind nginx) until stopped, with the
+# reCAPTCHA replacement of stubs/recaptcha on 127.0.0.1:8081.
 set -eu
 root=$(cd "$(dirname "$0")" && pwd)
 run="$root/.run"
@@ -9,6 +10,7 @@ mkdir -p "$run/logs"
 export MONO_IOMAP=all
 
 dotnet build "$root/src/Allevel.vbproj" -nologo -v q
+dotnet build "$root/stubs/recaptcha/Recaptcha.vbproj" -nologo -v q
 [ -f "$db" ] || sqlite3 "$db" < "$root/src/App_Data/allevel.sql"
 
 cat > "$run/nginx.conf" <<CONF
@@ -34,6 +36,8 @@ CONF
 
 pids=()
 trap 'kill "${pids[@]}" 2>/dev/null; wait' EXIT INT TERM
+dotnet "$root/stubs/recaptcha/bin/Debug/net10.0/Recaptcha.dll" 127.0.0.1:8081 YOUR_RECAPTCHA_SECRET &
+pids+=($!)
 fastcgi-mono-server4 /applications=/:"$root/src/" /socket=tcp:127.0.0.1:9000 &
 pids+=($!)
 nginx -p "$run" -c "$run/nginx.conf" -g 'daemon off;' &

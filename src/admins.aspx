@@ -37,7 +37,7 @@
             <asp:ControlParameter Name="f_name" ControlID="txtFname" PropertyName="Text" />
             <asp:ControlParameter Name="l_name" ControlID="txtLname" PropertyName="Text" />
             <asp:ControlParameter Name="phone" ControlID="txtPhone" PropertyName="Text" />
-            <asp:ControlParameter Name="email" ControlID="txtEmail" PropertyName="Text" />
+            <asp:ControlParameter Name="email" ControlID="txtEmail" PropertyName="Text" ConvertEmptyStringToNull="false" />
             <asp:ControlParameter Name="active" ControlID="CheckBoxActive" PropertyName="Checked" Type="Int32" />
             <asp:ControlParameter Name="role" ControlID="ddlRole" PropertyName="SelectedValue" />
             <asp:ControlParameter Name="city" ControlID="ddlCity" PropertyName="SelectedValue" />

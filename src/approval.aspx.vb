@@ -7,6 +7,7 @@ Public Class approval
         If Request.QueryString("approved") = "yes" Then
 
             PanleInsertConfirmation.Visible = True
+            Lable_conf_message.Text = Session("verfCode")
             linkbtoonEdit.Visible = False
             LinkButtonShowFormHideConfirm.Visible = False
 
@@ -29,8 +30,6 @@ Public Class approval
 
         ElseIf Session("cty") = 2 Then
             LabelCity.Text = "Erbil"
-        ElseIf Session("cty") = 3 Then
-            LabelCity.Text = "kirkuk"
         ElseIf Session("cty") = 3 Then
             LabelCity.Text = "Duhok"
 

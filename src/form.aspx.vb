@@ -12,10 +12,11 @@ Public Class form
     ''The ReCaptcha key and secret
     Protected Shared ReCaptcha_Key As String = "YOUR_RECAPTCHA_SITE_KEY"
     Protected Shared ReCaptcha_Secret As String = "YOUR_RECAPTCHA_SECRET"
+    Protected Shared ReCaptcha_Url As String = ConfigurationManager.AppSettings("ReCaptcha_Url")
 
     <WebMethod()> _
     Public Shared Function VerifyCaptcha(response As String) As String
-        Dim url As String = "https://www.google.com/recaptcha/api/siteverify?secret=" + Uri.EscapeDataString(ReCaptcha_Secret) + "&response=" + Uri.EscapeDataString(If(response, ""))
+        Dim url As String = ReCaptcha_Url + "api/siteverify?secret=" + Uri.EscapeDataString(ReCaptcha_Secret) + "&response=" + Uri.EscapeDataString(If(response, ""))
         Return (New WebClient).DownloadString(url)
     End Function
 

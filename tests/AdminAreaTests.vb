@@ -3,11 +3,10 @@ Public Class AdminAreaTests
         Return Browser.SignedIn(Seed.AdminPhone, Seed.AdminPass)
     End Function
 
-    ''' <summary>Opens the add form of admins.aspx or costumers.aspx, fills it and sends it.</summary>
+    ''' <summary>Opens the add form of admins.aspx or costumers.aspx, fills it (email left empty) and sends it.</summary>
     Private Shared Sub AddAccount(b As Browser, phone As String, role As String)
         b.Post("LinkButton4")
-        b.Post("btnAdd", "txtFname", "New", "txtLname", role, "txtPhone", phone, "txtEmail", phone & "@localhost",
-               "ddlRole", role, "ddlCity", "2", "txtPass", "secret1", "txtConfPass", "secret1")
+        b.Post("btnAdd", "txtFname", "New", "txtLname", role, "txtPhone", phone, "ddlRole", role, "ddlCity", "2", "txtPass", "secret1", "txtConfPass", "secret1")
     End Sub
 
     <Fact>

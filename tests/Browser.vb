@@ -31,7 +31,7 @@ Public Class Browser
             If Not chosen.Success Then chosen = Regex.Match(sel.Value, "<option[^>]* value=""([^""]*)""")
             fields(sel.Groups(1).Value) = WebUtility.HtmlDecode(chosen.Groups(1).Value)
         Next
-        For Each area As Match In Regex.Matches(Html, "<textarea name=""([^""]*)""[^>]*>([^<]*)</textarea>")
+        For Each area As Match In Regex.Matches(Html, "<textarea [^>]*name=""([^""]*)""[^>]*>([^<]*)</textarea>")
             fields(area.Groups(1).Value) = WebUtility.HtmlDecode(area.Groups(2).Value).TrimStart(ChrW(10))
         Next
         For i = 0 To values.Length - 1 Step 2

@@ -33,7 +33,7 @@ CREATE TABLE places (
     description TEXT NOT NULL DEFAULT '',
     SysUser_fkey INTEGER REFERENCES users (sysUser_id),
     approved INTEGER NOT NULL DEFAULT 0,
-    creation_date TEXT NOT NULL DEFAULT (datetime('now'))
+    creation_date TEXT NOT NULL
 );
 
 CREATE TABLE search_log (
