@@ -27,6 +27,7 @@ Public Class qrCode
                 img.ImageUrl = "data:image/png;base64," + Convert.ToBase64String(byteImage)
             End Using
         End Using
+        form1.Controls.Add(img)
     End Sub
 
 End Class

@@ -1,0 +1,1 @@
+<%@ Control AutoEventWireup="false" CodeBehind="auditor.ascx.vb" Inherits="Allevel.auditor" %>
