@@ -1,8 +1,4 @@
 Public Class AdminAreaTests
-    Private Shared Function Admin() As Browser
-        Return Browser.SignedIn(Seed.AdminPhone, Seed.AdminPass)
-    End Function
-
     ''' <summary>Opens the add form of admins.aspx or costumers.aspx, fills it (email left empty) and sends it.</summary>
     Private Shared Sub AddAccount(b As Browser, phone As String, role As String)
         b.Post("LinkButton4")
@@ -23,7 +19,7 @@ Public Class AdminAreaTests
 
     <Fact>
     Public Sub NameShowsAndLogoutClosesThePages()
-        Dim b = Admin()
+        Dim b = Browser.Admin()
         Assert.Equal("Site Admin", b.Text("LablabelName"))
         b.Post("lnkLogout")
         Assert.Equal("login.aspx", b.Page)
@@ -33,7 +29,7 @@ Public Class AdminAreaTests
 
     <Fact>
     Public Sub DashboardCountsFollowTheDatabase()
-        Dim numbers = Regex.Matches(Admin().Html, "<span class=""num"">(\d+)</span>").Select(Function(m) m.Groups(1).Value)
+        Dim numbers = Regex.Matches(Browser.Admin().Html, "<span class=""num"">(\d+)</span>").Select(Function(m) m.Groups(1).Value)
         Assert.Equal({Db.Query("SELECT COUNT(*) FROM users WHERE role = 'user' AND deleted = 0"),
                       Db.Query("SELECT COUNT(*) FROM places"),
                       Db.Query("SELECT COUNT(*) FROM places WHERE approved = 0"),
@@ -42,7 +38,7 @@ Public Class AdminAreaTests
 
     <Fact>
     Public Sub AddedAdminLogsInAndOnceDeletedIsGone()
-        Dim b = Admin()
+        Dim b = Browser.Admin()
         b.Open("admins.aspx")
         AddAccount(b, "07510000001", "admin")
         Assert.Contains("07510000001", b.Html)
@@ -57,7 +53,7 @@ Public Class AdminAreaTests
 
     <Fact>
     Public Sub AddedCustomerLogsInAndCancelHidesTheForm()
-        Dim b = Admin()
+        Dim b = Browser.Admin()
         b.Open("costumers.aspx")
         AddAccount(b, "07520000001", "user")
         Assert.Contains("07520000001", b.Html)
@@ -71,7 +67,7 @@ Public Class AdminAreaTests
 
     <Fact>
     Public Sub ChangedPasswordLogsInAndTheOldOneNoLonger()
-        Dim b = Admin()
+        Dim b = Browser.Admin()
         b.Open("changepassword.aspx?uid=4")
         Assert.Equal(Seed.UserPass, b.Text("LblOldPass"))
         b.Post("btnAdd", "txtPass", "changed9", "txtConfPass", "changed9")

@@ -47,7 +47,7 @@ Public Class Browser
         Return Load(client.PostAsync(New Uri(Url, action), New FormUrlEncodedContent(fields)).Result)
     End Function
 
-    ''' <summary>The text of the element with this id (its id or UniqueID ending in it).</summary>
+    ''' <summary>The text of the element with this id, or with a ClientID ending in _id.</summary>
     Public Function Text(id As String) As String
         Dim m = Regex.Match(Html, "<(\w+) id=""(\w*_)?" & id & """[^>]*>(.*?)</\1>", RegexOptions.Singleline)
         Return If(m.Success, WebUtility.HtmlDecode(m.Groups(3).Value).Trim(), Nothing)
@@ -80,5 +80,9 @@ Public Class Browser
         b.Open("login.aspx")
         b.Post("linkLogin", "textPhone", phone, "textPass", password)
         Return b
+    End Function
+
+    Public Shared Function Admin() As Browser
+        Return SignedIn(Seed.AdminPhone, Seed.AdminPass)
     End Function
 End Class

@@ -1,11 +1,7 @@
 Public Class PlacesTests
-    Private Shared Function Admin() As Browser
-        Return Browser.SignedIn(Seed.AdminPhone, Seed.AdminPass)
-    End Function
-
     <Fact>
     Public Sub ReviewedPlaceIsApprovedAndLeavesThePendingList()
-        Dim b = Admin()
+        Dim b = Browser.Admin()
         b.Open("pendingPlaces.aspx")
         Assert.Contains("ReviewAndApprove.aspx?id=3", b.Html)
         Assert.Contains("Duhok", b.Html)
@@ -26,7 +22,7 @@ Public Class PlacesTests
 
     <Fact>
     Public Sub DisplayShowsAPlace()
-        Dim b = Admin()
+        Dim b = Browser.Admin()
         b.Open("places.aspx")
         Assert.Contains("display.aspx?id=1", b.Html)
         b.Open("display.aspx?id=1")
@@ -38,7 +34,7 @@ Public Class PlacesTests
 
     <Fact>
     Public Sub MissingOrUnknownIdGoesToPlaces()
-        Dim b = Admin()
+        Dim b = Browser.Admin()
         For Each page In {"display.aspx", "display.aspx?id=999", "ReviewAndApprove.aspx", "ReviewAndApprove.aspx?id=999"}
             b.Open(page)
             Assert.Equal("places.aspx", b.Page)

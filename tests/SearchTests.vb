@@ -34,7 +34,7 @@ Public Class SearchTests
         Dim anonymous As New Browser()
         anonymous.Open("search.aspx")
         Assert.Equal("login.aspx", anonymous.Page)
-        Dim admin = Browser.SignedIn(Seed.AdminPhone, Seed.AdminPass)
+        Dim admin = Browser.Admin()
         admin.Open("search.aspx")
         Assert.Equal("login.aspx", admin.Page)
     End Sub
