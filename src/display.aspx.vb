@@ -17,13 +17,13 @@ Public Class display
         Else
             For Each drvPlace As DataRowView In dvPlaces
                 LabelId.Text = drvPlace("p_id")
-                LabelLat.Text = drvPlace("p_latitude")
-                LabelLong.Text = drvPlace("p_longitude")
+                LabelLat.Text = Server.HtmlEncode(drvPlace("p_latitude"))
+                LabelLong.Text = Server.HtmlEncode(drvPlace("p_longitude"))
                 LabelType.Text = drvPlace("p_type")
-                LabelPhone.Text = drvPlace("p_phoneNumber")
+                LabelPhone.Text = Server.HtmlEncode(drvPlace("p_phoneNumber"))
                 LabelCity.Text = drvPlace("c_name")
-                LabelName.Text = drvPlace("p_name")
-                LabelDescription.Text = drvPlace("description")
+                LabelName.Text = Server.HtmlEncode(drvPlace("p_name"))
+                LabelDescription.Text = Server.HtmlEncode(drvPlace("description"))
                 LabelUser.Text = drvPlace("SysUser_fkey")
                 LabelApproved.Text = drvPlace("approved")
                 LabelCreation.Text = drvPlace("creation_date")

@@ -65,13 +65,13 @@ Public Class search
                     'assign values
                     LabelId.Text = x.Item("p_id")
 
-                    LabelLat.Text = x.Item("p_latitude")
-                    LabelLong.Text = x.Item("p_longitude")
+                    LabelLat.Text = Server.HtmlEncode(x.Item("p_latitude"))
+                    LabelLong.Text = Server.HtmlEncode(x.Item("p_longitude"))
                     LabelType.Text = x.Item("p_type")
                     LabelCity.Text = x.Item("c_name")
-                    LabelName.Text = x.Item("p_name")
-                    LabelPhone.Text = x.Item("p_phoneNumber")
-                    LabelDescription.Text = x.Item("description")
+                    LabelName.Text = Server.HtmlEncode(x.Item("p_name"))
+                    LabelPhone.Text = Server.HtmlEncode(x.Item("p_phoneNumber"))
+                    LabelDescription.Text = Server.HtmlEncode(x.Item("description"))
 
                     ' qrcoder 
                     Dim coordinate As String = "https://www.google.com/maps/search/?api=1&query=" + LabelLat.Text + "," + LabelLong.Text

@@ -33,6 +33,18 @@ Public Class PlacesTests
     End Sub
 
     <Fact>
+    Public Sub MarkupInAPlaceShowsAsText()
+        Dim admin = Browser.Admin()
+        admin.Open("display.aspx?id=4")
+        Dim user = Browser.SignedIn(Seed.UserPhone, Seed.UserPass)
+        user.Post("bSearch", "tSearch", "07700000004")
+        For Each b In {admin, user}
+            Assert.Contains("Fish &amp; Chips &lt;Best&gt;", b.Html)
+            Assert.Contains("Tea &lt;i&gt;and&lt;/i&gt; cake", b.Html)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub MissingOrUnknownIdGoesToPlaces()
         Dim b = Browser.Admin()
         For Each page In {"display.aspx", "display.aspx?id=999", "ReviewAndApprove.aspx", "ReviewAndApprove.aspx?id=999"}

@@ -7,8 +7,9 @@ INSERT INTO users (sysUser_id, f_name, l_name, phone, email, role, city, user_pa
 INSERT INTO users (sysUser_id, f_name, l_name, phone, email, role, city, user_pass, active, deleted) VALUES
     (4, 'Pass', 'Change', '07500000004', 'pass@localhost', 'user', 1, 'L9fzORH210eXVoi4ht5o6g==', 1, 0);
 -- Places registered by the public (no SysUser_fkey): one approved, one left pending, one that the
--- approve test approves.
+-- approve test approves, and an approved one whose text holds markup.
 INSERT INTO places (p_id, p_latitude, p_longitude, p_type, p_city, p_name, p_phoneNumber, description, approved, creation_date) VALUES
     (1, '35.5613', '45.4370', 1, 1, 'Blue House', '07700000001', 'Near the park', 1, '2026-01-02 10:00:00'),
     (2, '36.1911', '44.0092', 2, 2, 'Corner Shop', '07700000002', 'Opposite the school', 0, '2026-01-03 11:00:00'),
-    (3, '36.8669', '42.9503', 3, 3, 'Hill Office', '07700000003', 'Second floor', 0, '2026-01-04 12:00:00');
+    (3, '36.8669', '42.9503', 3, 3, 'Hill Office', '07700000003', 'Second floor', 0, '2026-01-04 12:00:00'),
+    (4, '35.5700', '45.4400', 2, 1, 'Fish & Chips <Best>', '07700000004', 'Tea <i>and</i> cake', 1, '2026-01-05 09:00:00');
