@@ -38,7 +38,7 @@ Public Class ReviewAndApprove
             ' The redirect runs only after Update succeeds; if Update throws, the user stays here.
             Response.Redirect("pendingPlaces.aspx")
         Catch ex As Exception
-
+            Response.Write("<script>alert('Error Occured Please Contact admin');</script>")
         End Try
     End Sub
 End Class

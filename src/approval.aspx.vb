@@ -48,7 +48,7 @@ Public Class approval
     Protected Sub buttonConfirm_Click(sender As Object, e As EventArgs) Handles buttonConfirm.Click
 
         panelWrongPassword.Visible = False
-        If textBox_confirmation.Text = Session("verfCode") Then
+        If Page.IsValid AndAlso textBox_confirmation.Text.Equals(Session("verfCode")) Then
             Try
 
 
@@ -57,7 +57,7 @@ Public Class approval
 
 
             Catch ex As Exception
-
+                Response.Write("<script>alert('Error Occured Please Contact admin');</script>")
             End Try
 
         Else

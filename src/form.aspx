@@ -16,15 +16,14 @@
     <p>City: <asp:DropDownList ID="ddlCity" runat="server" DataSourceID="sdsCities" DataTextField="c_name" DataValueField="c_id" />
         <asp:RequiredFieldValidator ID="RQcity" runat="server" ControlToValidate="ddlCity" ErrorMessage="City is required" ForeColor="Red" /></p>
     <div class="g-recaptcha" data-sitekey="<%= ReCaptcha_Key %>" data-callback="captchaDone"></div>
-    <asp:TextBox ID="txtCaptcha" runat="server" ClientIDMode="Static" style="display:none" />
+    <%-- A password box is sent back empty, so each post of the form needs a fresh tick. --%>
+    <asp:TextBox ID="txtCaptcha" runat="server" ClientIDMode="Static" TextMode="Password" style="display:none" />
     <asp:RequiredFieldValidator ID="rfvCaptcha" runat="server" ControlToValidate="txtCaptcha" ErrorMessage="Tick the captcha" ForeColor="Red" />
     <p><asp:LinkButton ID="btnAdd" runat="server" Text="Next" /></p>
     <script src="<%= ReCaptcha_Url %>api.js"></script>
     <script>
         function captchaDone(token) {
-            PageMethods.VerifyCaptcha(token, function (answer) {
-                if (JSON.parse(answer).success) document.getElementById('txtCaptcha').value = token;
-            });
+            document.getElementById('txtCaptcha').value = token;
         }
     </script>
     <asp:SqlDataSource ID="sdsCheckPhone" runat="server" ConnectionString="<%$ ConnectionStrings:allevel %>" ProviderName="<%$ ConnectionStrings:allevel.ProviderName %>"

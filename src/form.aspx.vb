@@ -49,7 +49,7 @@ Public Class form
     End Sub
 
     Protected Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
-        If Page.IsPostBack Then
+        If Page.IsPostBack AndAlso Page.IsValid AndAlso New JavaScriptSerializer().Deserialize(Of Dictionary(Of String, Object))(VerifyCaptcha(txtCaptcha.Text))("success") Then
             Session("lat") = txtLatitude.Text
             Session("long") = txtLogitude.Text
 

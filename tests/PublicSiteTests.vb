@@ -1,11 +1,17 @@
 Imports System.Net.Http
 
 Public Class PublicSiteTests
-    ''' <summary>Opens form.aspx and sends it with this phone and latitude, in city 3.</summary>
+    ''' <summary>A token of the reCAPTCHA replacement, as its widget hands it to the page.</summary>
+    Private Shared Function Token() As String
+        Dim script = New HttpClient().GetStringAsync("http://127.0.0.1:8081/api.js").Result
+        Return Regex.Match(script, "\('([0-9a-f]{32})'\)").Groups(1).Value
+    End Function
+
+    ''' <summary>Opens form.aspx and sends it with this phone and latitude, in city 3, the captcha ticked.</summary>
     Private Shared Function SubmitForm(b As Browser, phone As String, latitude As String) As String
         b.Open("form.aspx")
         Return b.Post("btnAdd", "txtLatitude", latitude, "txtLogitude", "44.01", "txtName", "Green Door",
-                      "txtPhone", phone, "ddlType", "2", "txtDescription", "Blue gate", "ddlCity", "3", "txtCaptcha", "ok")
+                      "txtPhone", phone, "ddlType", "2", "txtDescription", "Blue gate", "ddlCity", "3", "txtCaptcha", Token())
     End Function
 
     <Fact>
@@ -22,7 +28,7 @@ Public Class PublicSiteTests
         Assert.Contains("value=""07790000001""", b.Html)
         Assert.Contains("<option selected=""selected"" value=""3"">", b.Html)
         Assert.Contains("Blue gate</textarea>", b.Html)
-        b.Post("btnAdd", "txtName", "Green Door 2", "txtDescription", "")
+        b.Post("btnAdd", "txtName", "Green Door 2", "txtDescription", "", "txtCaptcha", Token())
         Assert.Equal("Green Door 2", b.Text("LabelName"))
 
         b.Post("LinkButtonShowFormHideConfirm")
@@ -43,7 +49,7 @@ Public Class PublicSiteTests
     Public Sub UsedPhoneAndMissingLocationAreRefused()
         Dim b As New Browser()
         b.Open("form.aspx")
-        b.Post("btnAdd", "txtLatitude", "1", "txtLogitude", "2", "txtPhone", "07700000002", "txtCaptcha", "ok")
+        b.Post("btnAdd", "txtLatitude", "1", "txtLogitude", "2", "txtPhone", "07700000002", "txtCaptcha", Token())
         Assert.Equal("phone number already used", b.Text("lblPhoneFeedback"))
 
         SubmitForm(b, "07790000002", "")
@@ -56,10 +62,34 @@ Public Class PublicSiteTests
     End Sub
 
     <Fact>
+    Public Sub FormWithoutCaptchaAndEmptyCodeWithoutOneMadeAreRefused()
+        Dim b As New Browser()
+        b.Open("form.aspx")
+        b.Post("btnAdd", "txtLatitude", "36.2", "txtLogitude", "44.01", "txtPhone", "07790000003")
+        Assert.Equal("form.aspx", b.Page)
+
+        SubmitForm(b, "07790000003", "36.2")
+        Assert.Equal("approval.aspx", b.Page)
+        b.Open("approval.aspx?approved=yes")
+        b.Post("buttonConfirm", "textBox_confirmation", "")
+        Assert.Equal("approval.aspx", b.Page)
+        Assert.Equal("", Db.Query("SELECT p_id FROM places WHERE p_phoneNumber = '07790000003'"))
+    End Sub
+
+    <Fact>
+    Public Sub PlaceThatCannotBeStoredIsReported()
+        Dim b As New Browser()
+        SubmitForm(b, Seed.RefusedPlacePhone, "36.3")
+        b.Post("LinkButtonShowFormHideConfirm")
+        b.Post("buttonConfirm", "textBox_confirmation", b.Text("Lable_conf_message"))
+        Assert.Equal("approval.aspx", b.Page)
+        Assert.Contains("alert('Error Occured", b.Html)
+    End Sub
+
+    <Fact>
     Public Sub CaptchaTokenFromTheWidgetVerifiesOnce()
         Dim client As New HttpClient()
-        Dim script = client.GetStringAsync("http://127.0.0.1:8081/api.js").Result
-        Dim token = Regex.Match(script, "\('([0-9a-f]{32})'\)").Groups(1).Value
+        Dim token = PublicSiteTests.Token()
         Dim verify = Function(t As String) client.PostAsync(Browser.Root & "form.aspx/VerifyCaptcha",
             New StringContent("{""response"":""" & t & """}", Text.Encoding.UTF8, "application/json")).Result.Content.ReadAsStringAsync().Result
         Assert.Contains("\""success\"": true", verify(token))

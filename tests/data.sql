@@ -13,3 +13,6 @@ INSERT INTO places (p_id, p_latitude, p_longitude, p_type, p_city, p_name, p_pho
     (2, '36.1911', '44.0092', 2, 2, 'Corner Shop', '07700000002', 'Opposite the school', 0, '2026-01-03 11:00:00'),
     (3, '36.8669', '42.9503', 3, 3, 'Hill Office', '07700000003', 'Second floor', 0, '2026-01-04 12:00:00'),
     (4, '35.5700', '45.4400', 2, 1, 'Fish & Chips <Best>', '07700000004', 'Tea <i>and</i> cake', 1, '2026-01-05 09:00:00');
+-- The database refuses a place with this phone number (Seed.RefusedPlacePhone).
+CREATE TRIGGER refuse_place BEFORE INSERT ON places WHEN NEW.p_phoneNumber = '07790000009'
+BEGIN SELECT RAISE(ABORT, 'refused'); END;
