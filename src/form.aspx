@@ -1,7 +1,7 @@
 <%@ Page Title="Register a place" MasterPageFile="~/public.Master" AutoEventWireup="false" CodeBehind="form.aspx.vb" Inherits="Allevel.form" %>
 
 <asp:Content ContentPlaceHolderID="ContentPlaceHolder1" runat="server">
-    <asp:ScriptManager ID="ScriptManager1" runat="server" EnablePageMethods="true" />
+    <asp:ScriptManager ID="ScriptManager1" runat="server" />
     <h2>Register a place</h2>
     <asp:Label ID="lblLocationFeedback" runat="server" />
     <p>Latitude: <asp:TextBox ID="txtLatitude" runat="server" />
