@@ -3,25 +3,25 @@ Public Class MoreDetails
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        Dim ID As String
+        Dim typeId As String
 
-        ID = Request.QueryString("type")
+        typeId = Request.QueryString("type")
 
 
-        If ID = "1" Or ID = "2" Or ID = "3" Then
-            If ID = "1" Then
+        If typeId = "1" Or typeId = "2" Or typeId = "3" Then
+            If typeId = "1" Then
 
                 lblType.Text = "Admins"
                 labelDetails.Text = "First Type is Admins: Admins are those who are controlling EZreach smart delivery system, and they are observing and monitoring the system 24/7."
                 ImageShow.ImageUrl = "assetsFrontEnd/images/admins.png"
 
-            ElseIf ID = "2" Then
+            ElseIf typeId = "2" Then
 
                 lblType.Text = "Suppliers"
                 ImageShow.ImageUrl = "assetsFrontEnd/images/Suppliers.png"
                 labelDetails.Text = "Second Type is Clients: Clients are shop owners who subscribe EZreach smart delivery system in order to deliver the packages to the required location on EZreach map depending on user demands. "
 
-            ElseIf ID = "3" Then
+            ElseIf typeId = "3" Then
 
                 lblType.Text = "Users"
                 ImageShow.ImageUrl = "assetsFrontEnd/images/Users.png"

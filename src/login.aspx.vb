@@ -14,22 +14,22 @@ Public Class login
         Dim PhoneStr As String = textPhone.Text
         Dim PassStr As String = Encrypt(textPass.Text)
 
-        Dim REc As DataRowView
+        Dim rec As DataRowView
 
-        For Each REc In ResultView
+        For Each rec In ResultView
 
-            Dim recPhone = CStr(REc("phone"))
+            Dim recPhone = CStr(rec("phone"))
 
-            If REc("user_pass") = PassStr And recPhone = Trim(PhoneStr) Then
+            If rec("user_pass") = PassStr And recPhone = Trim(PhoneStr) Then
 
-                If REc("active") = "1" Then
+                If rec("active") = "1" Then
 
-                    Session("u_id") = REc("sysUser_id")
-                    Session("u_name") = REc("f_name") + " " + REc("l_name")
-                    Session("u_role") = REc("role")
-                    Session("u_phone") = REc("phone")
-                    Session("u_email") = REc("email")
-                    Session("u_city") = REc("city")
+                    Session("u_id") = rec("sysUser_id")
+                    Session("u_name") = rec("f_name") + " " + rec("l_name")
+                    Session("u_role") = rec("role")
+                    Session("u_phone") = rec("phone")
+                    Session("u_email") = rec("email")
+                    Session("u_city") = rec("city")
                     Session("loginSesion") = "868868"
 
                     If (Session("u_role") = "admin") Then

@@ -41,11 +41,11 @@ Public Class search
             End Try
 
 
-            Dim R As System.Data.DataView = SqlDataSourceSearch.Select(DataSourceSelectArguments.Empty)
+            Dim dvPlaces As System.Data.DataView = SqlDataSourceSearch.Select(DataSourceSelectArguments.Empty)
 
 
             ' With zero rows, only the no-result panel is shown.
-            If (R.Count < 1) Then
+            If (dvPlaces.Count < 1) Then
 
                 PanelNoResult.Visible = True
                 PanelMap.Visible = False
@@ -60,31 +60,31 @@ Public Class search
 
                 ' Each row overwrites the labels, so they end up showing the last row, while every
                 ' row adds its own QR image.
-                For Each x As DataRowView In R
+                For Each drvPlace As DataRowView In dvPlaces
 
                     'assign values
-                    LabelId.Text = x.Item("p_id")
+                    LabelId.Text = drvPlace.Item("p_id")
 
-                    LabelLat.Text = Server.HtmlEncode(x.Item("p_latitude"))
-                    LabelLong.Text = Server.HtmlEncode(x.Item("p_longitude"))
-                    LabelType.Text = x.Item("p_type")
-                    LabelCity.Text = x.Item("c_name")
-                    LabelName.Text = Server.HtmlEncode(x.Item("p_name"))
-                    LabelPhone.Text = Server.HtmlEncode(x.Item("p_phoneNumber"))
-                    LabelDescription.Text = Server.HtmlEncode(x.Item("description"))
+                    LabelLat.Text = Server.HtmlEncode(drvPlace.Item("p_latitude"))
+                    LabelLong.Text = Server.HtmlEncode(drvPlace.Item("p_longitude"))
+                    LabelType.Text = drvPlace.Item("p_type")
+                    LabelCity.Text = drvPlace.Item("c_name")
+                    LabelName.Text = Server.HtmlEncode(drvPlace.Item("p_name"))
+                    LabelPhone.Text = Server.HtmlEncode(drvPlace.Item("p_phoneNumber"))
+                    LabelDescription.Text = Server.HtmlEncode(drvPlace.Item("description"))
 
                     ' qrcoder 
                     Dim coordinate As String = "https://www.google.com/maps/search/?api=1&query=" + LabelLat.Text + "," + LabelLong.Text
 
                     Dim qr As QRCodeGenerator = New QRCodeGenerator()
                     ' Level Q can recover about a quarter of the code if it is damaged.
-                    Dim dt As QRCoder.QRCode = New QRCoder.QRCode(qr.CreateQrCode(coordinate, QRCodeGenerator.ECCLevel.Q))
+                    Dim qrCodeResult As QRCoder.QRCode = New QRCoder.QRCode(qr.CreateQrCode(coordinate, QRCodeGenerator.ECCLevel.Q))
                     Dim imgBarCode As System.Web.UI.WebControls.Image = New System.Web.UI.WebControls.Image()
                     imgBarCode.Height = 200
                     imgBarCode.Width = 200
                     ' This draws 20 pixels per module, and the 200x200 control scales the image
                     ' down.
-                    Using bitMap As Bitmap = dt.GetGraphic(20)
+                    Using bitMap As Bitmap = qrCodeResult.GetGraphic(20)
                         Using ms As MemoryStream = New MemoryStream()
                             bitMap.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
                             Dim byteImage As Byte() = ms.ToArray()
