@@ -84,9 +84,9 @@ Public Class approval
         Dim values As String = "1234567890"
 
         Dim passwordString As String = values
-        passwordString += Convert.ToString(values)
+        passwordString += values
 
-        Dim len = Int32.Parse(6)
+        Dim len = 6
 
         Dim otp As String = String.Empty
         For i As Integer = 0 To len - 1
@@ -95,11 +95,11 @@ Public Class approval
             Dim str As String = String.Empty
 
             Dim n As Integer = SecureNext(passwordString.Length)
-            str = passwordString.ToCharArray()(n).ToString()
+            str = passwordString(n)
 
             Do While otp.IndexOf(str) <> -1
                 n = SecureNext(passwordString.Length)
-                str = passwordString.ToCharArray()(n).ToString()
+                str = passwordString(n)
             Loop
             otp += str
 

@@ -20,9 +20,6 @@ Public Class form
         Return (New WebClient).DownloadString(url)
     End Function
 
-    Private Shared Sub Main(args As String())
-
-    End Sub
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         If Not Request.QueryString("edit") = "yes" Then
